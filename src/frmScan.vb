@@ -166,8 +166,8 @@ Public Class frmScan
         End If
         If scanned Then
             Dim j As Integer = 0
-            ' This local i shadows the field. It counts flags 0..28, and only a count of zero is
-            ' acted on.
+            ' This local i shadows the field. It counts flags 0..28; only a count of zero with
+            ' nothing reported gives the No Problems text.
             For i As Integer = 1 To 29
 
                 If offsets(i - 1, 0) = True Then
@@ -177,7 +177,7 @@ Public Class frmScan
 
                 End If
             Next
-            If j = 0 Then
+            If j = 0 And errors = "" Then
                 errorbox.Text = "No Problems with default 4 player levels' header settings, all seem to conform with general online restrictions"
             End If
         End If
