@@ -41,7 +41,7 @@ Public Class frmPop
             FileGet(1, content)
             ' Mid is 1-based, so this sets file byte 88 (the 89th) to the player count 2, 3 or 4.
             Mid(content, 89, 1) = Chr(player)
-            FilePut(1, content)
+            FilePut(1, content, 1)
             FileClose(1)
             MsgBox("Level: " + level_name(i2) + " done!")
             i2 = i2 + 1
