@@ -42,7 +42,7 @@ Public Class frmHDR
         name2 = Asc(Mid(hfile, 89, 1))
         ' The level name is 30 bytes starting at position 56.
         name = Mid(hfile, 56, 30)
-        aifile = Asc(Mid(hfile, 97, 1))
+        aifile = Hex(Asc(Mid(hfile, 97, 1)))
         tspeed = Asc(Mid(hfile, 98, 1))
 
         'Goes into marker array, converts and then stores the value that was 
@@ -106,9 +106,10 @@ Public Class frmHDR
 
         Dim testa As String
         testa = tb4.Text
-        ' The Mid statement writes at most 30 characters from position 57. A shorter name
-        ' overwrites only its own length, and the remaining bytes keep their previous content.
-        Mid(hfile, 57, 30) = tb4.Text
+        ' The Mid statement writes at most 30 characters from position 56, where LoadStuff reads
+        ' the name. A shorter name overwrites only its own length, and the remaining bytes keep
+        ' their previous content.
+        Mid(hfile, 56, 30) = tb4.Text
         Mid(hfile, 89, 1) = Chr(tb5.Text) 'Player Number
 
         'Copies array into hfile
@@ -126,7 +127,7 @@ Public Class frmHDR
         "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24"}
         Dim slopestyle() As String = {"0", "2", "3", "4", "5", "6", "7"}
 
-        Mid(hfile, 97, 1) = Chr(landscape(cb1.SelectedIndex)) 'AI Script
+        Mid(hfile, 97, 1) = Chr("&H" & landscape(cb1.SelectedIndex)) 'AI Script
         Mid(hfile, 98, 1) = Chr(slopestyle(cb2.SelectedIndex)) 'Landscape Style
 
     End Sub

@@ -52,7 +52,7 @@ Module Ui
         If reply.StartsWith("file:") Then
             Dim name = Controls(window).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
             name.Text = Path.GetFullPath(reply.Substring(5))
-            reply = If(window.Text = "Open", "Open", "Save")
+            reply = buttons.First(Function(b) b.Text = "Open" OrElse b.Text = "Save").Text
         End If
         buttons.First(Function(b) b.Text = reply).PerformClick()
     End Sub
