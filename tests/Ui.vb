@@ -84,7 +84,7 @@ Module Ui
         Return "C:\Program Files\Bullfrog\Populous\levels\levl2" & level & ".hdr"
     End Function
 
-    ' A 616-byte header whose bytes differ from each other and from the level's other headers.
+    ' A 616-byte header holding every byte value, shifted by the seed so that headers differ.
     Function Header(seed As Integer) As Byte()
         Return Enumerable.Range(0, 616).Select(Function(n) CByte((n * 7 + seed * 31) Mod 256)).ToArray()
     End Function
