@@ -8,10 +8,10 @@ Public Class PopTests
     Public Sub New()
         NewWorkingFolder()
         form = Show(Of frmPop)()
-        For n = 0 To 4
-            headers(n)(88) = 4
-            File.WriteAllBytes(LevelFile(LevelNumbers(n)), headers(n))
+        For Each levelHeader In headers
+            levelHeader(88) = 4
         Next
+        WriteHeaders(headers)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -20,11 +20,11 @@ Public Class PopTests
 
     ' Asserts that each level's header is as written but for byte 88, which holds its player count.
     Private Sub AssertPlayers(ParamArray players() As Byte)
+        Dim expected = headers.Select(Function(header) DirectCast(header.Clone(), Byte())).ToArray()
         For n = 0 To 4
-            Dim expected = DirectCast(headers(n).Clone(), Byte())
-            expected(88) = players(n)
-            Assert.Equal(expected, File.ReadAllBytes(LevelFile(LevelNumbers(n))))
+            expected(n)(88) = players(n)
         Next
+        AssertHeaders(expected)
     End Sub
 
     <Fact>

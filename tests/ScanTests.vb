@@ -24,18 +24,6 @@ Public Class ScanTests
         Return copy
     End Function
 
-    Private Shared Sub WriteHeaders(headers As Byte()())
-        For n = 0 To 4
-            File.WriteAllBytes(LevelFile(LevelNumbers(n)), headers(n))
-        Next
-    End Sub
-
-    Private Shared Sub AssertHeaders(headers As Byte()())
-        For n = 0 To 4
-            Assert.Equal(headers(n), File.ReadAllBytes(LevelFile(LevelNumbers(n))))
-        Next
-    End Sub
-
     Private Function Report() As String()
         Return Find(form, "errorbox").Text.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
     End Function

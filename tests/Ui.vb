@@ -84,6 +84,19 @@ Module Ui
         Return "C:\Program Files\Bullfrog\Populous\levels\levl2" & level & ".hdr"
     End Function
 
+    ' Writes the five levels' headers, in the order of LevelNumbers.
+    Sub WriteHeaders(headers As Byte()())
+        For n = 0 To 4
+            File.WriteAllBytes(LevelFile(LevelNumbers(n)), headers(n))
+        Next
+    End Sub
+
+    Sub AssertHeaders(headers As Byte()())
+        For n = 0 To 4
+            Assert.Equal(headers(n), File.ReadAllBytes(LevelFile(LevelNumbers(n))))
+        Next
+    End Sub
+
     ' A 616-byte header holding every byte value, shifted by the seed so that headers differ.
     Function Header(seed As Integer) As Byte()
         Return Enumerable.Range(0, 616).Select(Function(n) CByte((n * 7 + seed * 31) Mod 256)).ToArray()
