@@ -132,7 +132,7 @@ Public Class frmHDR
 
     End Sub
 
-    Sub saveFile()
+    Function saveFile() As DialogResult
         'Saves a file
         Dim saveD As DialogResult 'Variable to check what button user pressed
         Dim save As New SaveFileDialog 'Create a new save dialog
@@ -145,15 +145,17 @@ Public Class frmHDR
         saveD = save.ShowDialog 'Gets the save dialog
         If saveD <> DialogResult.Cancel Then 'If the user doesn't click cancel
             ' Each opener uses its own file number: 1 for open, 2 for save as, 3 for save.
-            FileOpen(2, save.FileName, OpenMode.Binary) 'Open the file
             GetStuff() 'Save data and put it into the file
-            ' Writes all 616 characters starting at byte 1. In Binary mode an existing file is not
-            ' truncated first.
+            ' Binary mode does not truncate an existing file, so a longer one is deleted first.
+            System.IO.File.Delete(save.FileName)
+            FileOpen(2, save.FileName, OpenMode.Binary) 'Open the file
+            ' Writes all 616 characters starting at byte 1.
             FilePut(2, hfile, 1) 'Write the file
             FileClose(2) 'Close the file
             MsgBox("Header saved to " & save.FileName & " successfully!") 'Print that it saved
         End If
-    End Sub
+        Return saveD
+    End Function
 
 
     Sub openFile()
@@ -190,6 +192,8 @@ Public Class frmHDR
                 'Variable lets the program know that the user DID open a file
                 'It was originally meant for a "you can't do X unless you do "
                 'Y style things
+                ' Fills the marker boxes from the loaded file for the marker already selected.
+                mklb_SelectedIndexChanged(mklb, EventArgs.Empty)
             End If
         End If
 
@@ -238,8 +242,8 @@ Public Class frmHDR
             Exit Sub
         End If
 
-        FileOpen(3, myFile, OpenMode.Binary)
         GetStuff()
+        FileOpen(3, myFile, OpenMode.Binary)
         ' Writes back to the path of the last successful open, without showing a dialog.
         FilePut(3, hfile, 1)
         FileClose(3)
@@ -256,12 +260,15 @@ Public Class frmHDR
             'Ask to save
             If quest <> Windows.Forms.DialogResult.No Then
                 'If they click yes then save, then exit
-                saveFile()
-                ' Me.Close raises FormClosing, which asks its own Yes/No/Cancel question while
-                ' firstClick is set.
+                ' Cancelling the Save As dialog keeps the form open.
+                If saveFile() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+                ' Me.Close raises FormClosing, which asks its own Yes/No/Cancel question only
+                ' while firstClick is set, so it is cleared once this question is answered.
+                firstClick = False
                 Me.Close()
             Else
                 'No save, just close
+                firstClick = False
                 Me.Close()
             End If
         Else
@@ -419,10 +426,11 @@ Public Class frmHDR
             closeb = MessageBox.Show("Would you like to save before quitting?", "Question", _
                        MessageBoxButtons.YesNoCancel, MessageBoxIcon.Warning)
             If closeb = Windows.Forms.DialogResult.Yes Then
-                saveFile()
+                ' Yes saves through the Save As dialog; cancelling that dialog keeps the form open.
+                If saveFile() = Windows.Forms.DialogResult.Cancel Then e.Cancel = True
             End If
             If closeb = Windows.Forms.DialogResult.Cancel Then
-                ' Cancel keeps the form open, and Yes saves through the Save As dialog.
+                ' Cancel keeps the form open.
                 e.Cancel = True
             End If
             If closeb = Windows.Forms.DialogResult.No Then

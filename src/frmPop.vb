@@ -24,9 +24,9 @@ Public Class frmPop
             ' checked below.
             content = New String(vbNullChar, 616) 'represents header size (always 616 on fe)
             myFile = MyFilePath + "\levl2" + level_array(i2) + ".hdr" 'opens in order of player size
-            'check hdr lenght
+            'check hdr lenght; a missing file counts as length 0
             Dim fi As New FileInfo(myFile)
-            Dim lng As Long = fi.Length
+            Dim lng As Long = If(fi.Exists, fi.Length, 0)
             If lng <> 616 Then 'not a hdr
                 MsgBox("Invalid HDR File! Aborted Procedure: levl2" + level_array(i2) + ".hdr")
                 pb1.Value = 0

@@ -39,9 +39,9 @@ Public Class frmScan
             ' the loop so that the next run starts at the first level.
             myFile = MyFilePath & "\levl2" & level_array(i2) & ".hdr"
             Dim info As New System.IO.FileInfo(myFile)
-            Dim file_size As Long = info.Length
-            ' A wrong size stops the whole run at this file. Files before it have already been
-            ' rewritten.
+            Dim file_size As Long = If(info.Exists, info.Length, 0)
+            ' A missing file or a wrong size stops the whole run at this file. Files before it have
+            ' already been rewritten.
             If file_size <> 616 Then
                 MsgBox("Invalid HDR File! Aborted Procedure: levl2" & level_array(i2) & ".hdr")
                 pb1.Value = 0
@@ -105,16 +105,21 @@ Public Class frmScan
         ' unchanged.
         Dim i2 As Integer = 0
         Dim InvalidHdr As Boolean = False
+        ' Each scan flags only what it finds itself.
+        ReDim offsets(29, 0)
 
         For i = 1 To 5
 
             Dim Buffer As String = New String(Chr(0), 616)
             If InvalidHdr = True Then InvalidHdr = False
             Dim myFile As String = MyFilePath & "\levl2" & level_array(i2) & ".hdr"
-            FileOpen(1, myFile, OpenMode.Binary)
-            FileGet(1, Buffer, 1)
             Dim info As New System.IO.FileInfo(myFile)
-            Dim file_size As Long = info.Length
+            ' A missing file is not opened, as that would create it, and counts as the wrong size.
+            Dim file_size As Long = If(info.Exists, info.Length, 0)
+            If info.Exists Then
+                FileOpen(1, myFile, OpenMode.Binary)
+                FileGet(1, Buffer, 1)
+            End If
             If file_size <> 616 Then
                 errors = errors & "Header Invalid: " & level_name(i2) & vbCr & vbTab & errorstr
                 InvalidHdr = True

@@ -119,15 +119,14 @@ Public Class HdrTests
     End Sub
 
     <Fact>
-    Public Sub Closing_after_an_Open_asks_and_Cancel_keeps_the_form_open()
+    Public Sub Closing_after_an_Open_asks_once_and_Cancel_keeps_the_form_open()
         Assert.Equal(1, Click(form, "Button1", "OK").Count)
         Open("level.hdr")
 
-        Dim seen = Click(form, "btnClose", "No", "Cancel")
+        Assert.Equal({"Would you like to save before quitting?"}, Answer(AddressOf form.Close, "Cancel"))
 
-        Assert.Equal({"Do you wish to save before leaving?", "Would you like to save before quitting?"}, seen)
         Assert.False(form.IsDisposed)
-        Click(form, "btnClose", "No", "No")
+        Assert.Equal({"Do you wish to save before leaving?"}, Click(form, "btnClose", "No"))
         Assert.True(form.IsDisposed)
         Assert.Equal(original, File.ReadAllBytes("level.hdr"))
     End Sub

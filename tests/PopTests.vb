@@ -39,16 +39,21 @@ Public Class PopTests
         Next
     End Sub
 
-    <Fact>
-    Public Sub A_header_of_the_wrong_size_stops_the_run_and_the_next_run_starts_at_the_first_level()
+    ' A size of -1 leaves the header missing.
+    <Theory>
+    <InlineData(615)>
+    <InlineData(-1)>
+    Public Sub A_header_of_the_wrong_size_or_a_missing_one_stops_the_run_and_the_next_run_starts_at_the_first_level(size As Integer)
         Dim wrong = LevelFile("128")
-        File.WriteAllBytes(wrong, headers(2).Take(615).ToArray())
+        File.Delete(wrong)
+        If size >= 0 Then File.WriteAllBytes(wrong, headers(2).Take(size).ToArray())
 
         Dim seen = Click(form, "btn2", "Yes", "OK", "OK", "OK")
 
         Assert.Equal({"Proceed?", "Level: TWO ON TWO done!", "Level: CRATERS done!",
                       "Invalid HDR File! Aborted Procedure: levl2128.hdr"}, seen)
-        Assert.Equal(headers(2).Take(615), File.ReadAllBytes(wrong))
+        Assert.Equal(size >= 0, File.Exists(wrong))
+        If size >= 0 Then Assert.Equal(headers(2).Take(size), File.ReadAllBytes(wrong))
         File.WriteAllBytes(wrong, headers(2))
         AssertPlayers(2, 2, 4, 4, 4)
 
