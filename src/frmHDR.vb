@@ -18,32 +18,31 @@ Public Class frmHDR
     Sub LoadStuff()
         'Loads the header file into their proper locations after file is loaded.
 
-        Dim a As String  'Mana
-        Dim b As String  'Vehicles
-        Dim c As String  'Buildings
+        Dim redScript As String
+        Dim yellowScript As String
+        Dim greenScript As String
         Dim x As Integer
         Dim pos As Integer
         ' Marker data starts at position 100 of hfile, which uses 1-based Mid positions.
         pos = 100
 
-        Dim name As String 'File Name
-        Dim name2 As String 'Player Number
-        Dim aifile As String
-        Dim tspeed As String 'Landscape style
-        Dim b1, b2, b3 As String
+        Dim name As String 'Level Name
+        Dim players As String 'Player Number
+        Dim landscape As String
+        Dim treeStyle As String
 
 
         'Populates value for stuff that gets converted from ASCII to 
         'normal numbers
 
-        b = Asc(Mid(hfile, 90, 1))
-        c = Asc(Mid(hfile, 91, 1))
-        a = Asc(Mid(hfile, 92, 1))
-        name2 = Asc(Mid(hfile, 89, 1))
+        redScript = Asc(Mid(hfile, 90, 1))
+        yellowScript = Asc(Mid(hfile, 91, 1))
+        greenScript = Asc(Mid(hfile, 92, 1))
+        players = Asc(Mid(hfile, 89, 1))
         ' The level name is 30 bytes starting at position 56.
         name = Mid(hfile, 56, 30)
-        aifile = Hex(Asc(Mid(hfile, 97, 1)))
-        tspeed = Asc(Mid(hfile, 98, 1))
+        landscape = Hex(Asc(Mid(hfile, 97, 1)))
+        treeStyle = Asc(Mid(hfile, 98, 1))
 
         'Goes into marker array, converts and then stores the value that was 
         'Read from the header file
@@ -56,14 +55,10 @@ Public Class frmHDR
             pos = pos + 2
         Next
 
-        b1 = Asc(Mid(hfile, 1, 1)) 'First three numbers
-        b2 = Asc(Mid(hfile, 2, 1))
-        b3 = Chr(Asc(Mid(hfile, 3, 1))) 'Tree style
-
         'Puts the values into the textboxes and combo boxes
-        tb1.Text = b 'Vehicle
-        tb2.Text = c 'Buildings
-        tb3.Text = a 'Mana
+        tb1.Text = redScript
+        tb2.Text = yellowScript
+        tb3.Text = greenScript
         tb4.Text = "" 'Level Name
 
         'Populates the Level Name textbox
@@ -72,11 +67,11 @@ Public Class frmHDR
             tb4.Text = tb4.Text & Mid(name, x, 1)
         Next
 
-        tb5.Text = name2 'Player Number
+        tb5.Text = players 'Player Number
         ' On a DropDownList, setting Text selects the matching item only when that text appears in
         ' the list.
-        cb1.Text = aifile 'AI Script name
-        cb2.Text = tspeed 'Landscape Style
+        cb1.Text = landscape
+        cb2.Text = treeStyle
     End Sub
 
     Sub GetStuff()
@@ -84,15 +79,15 @@ Public Class frmHDR
         'Positions in the hfile variable
 
         'HEADER FILE POSITIONS
-        '90 - Vehicles
-        '91 - Buildings
-        '92 - Mana
+        '90 - Red AI script
+        '91 - Yellow AI script
+        '92 - Green AI script
         '100 - Marker Values (up until 611)
         '1 - 3 - ??? (In terms of hfile variable, that's 2 more)
         '3 - Tree ??
         '56-85 Level Name
-        '97 - AI Script Name
-        '98 - Tspeed (landscape style)
+        '97 - Landscape
+        '98 - Tree style
 
         Dim x As Integer
         Dim pos As Integer
@@ -104,8 +99,6 @@ Public Class frmHDR
         Mid(hfile, 91, 1) = Chr(tb2.Text)
         Mid(hfile, 92, 1) = Chr(tb3.Text)
 
-        Dim testa As String
-        testa = tb4.Text
         ' The Mid statement writes at most 30 characters from position 56, where LoadStuff reads
         ' the name. A shorter name overwrites only its own length, and the remaining bytes keep
         ' their previous content.
@@ -125,10 +118,10 @@ Public Class frmHDR
         ' lookup goes by SelectedIndex.
         Dim landscape() As String = {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "A", "B", "C", "D", "E", "F", _
         "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24"}
-        Dim slopestyle() As String = {"0", "2", "3", "4", "5", "6", "7"}
+        Dim treeStyle() As String = {"0", "2", "3", "4", "5", "6", "7"}
 
-        Mid(hfile, 97, 1) = Chr("&H" & landscape(cb1.SelectedIndex)) 'AI Script
-        Mid(hfile, 98, 1) = Chr(slopestyle(cb2.SelectedIndex)) 'Landscape Style
+        Mid(hfile, 97, 1) = Chr("&H" & landscape(cb1.SelectedIndex))
+        Mid(hfile, 98, 1) = Chr(treeStyle(cb2.SelectedIndex))
 
     End Sub
 
@@ -160,14 +153,14 @@ Public Class frmHDR
 
     Sub openFile()
         'Opens a file
-        Dim saveD As DialogResult 'Same thing as save
+        Dim openD As DialogResult 'Variable to check what button user pressed
         Dim open As New OpenFileDialog
         open.Title = "Open a new header file"
         open.InitialDirectory = myFilePath
         open.DefaultExt = ".hdr"
         open.Filter = "Header Files (levl20**.hdr)|levl20**.hdr|Header Files (*.hdr)|*.hdr"
-        saveD = open.ShowDialog
-        If saveD <> DialogResult.Cancel Then
+        openD = open.ShowDialog
+        If openD <> DialogResult.Cancel Then
             'If the user like you know, clicks open instead of cancel
             myFile = open.FileName
             Dim fi As New System.IO.FileInfo(myFile)
