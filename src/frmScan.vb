@@ -3,11 +3,11 @@ Public Class frmScan
     ''' Each expected byte is kept as a decimal string. For example, 60 is 3C, 215 is D7, 195 is C3,
     ''' 159 is 9F and 1 is 01, matching the hex in the scan messages.
     ''' </summary>
-    Private b1() As String = {CStr(60), CStr(0)}
-    Private b2() As String = {CStr(215), CStr(0)}
-    Private b3() As String = {CStr(195), CStr(0)}
-    Private b5() As String = {CStr(159), CStr(0)}
-    Private b6() As String = {CStr(1), CStr(0)}
+    Private b1() As String = {"60", "0"}
+    Private b2() As String = {"215", "0"}
+    Private b3() As String = {"195", "0"}
+    Private b5() As String = {"159", "0"}
+    Private b6() As String = {"1", "0"}
     ''' <summary>
     ''' Index n (0..4) marks level n as needing a fix. Index n+5..n+9 marks which of its five header
     ''' bytes differ.
@@ -75,8 +75,8 @@ Public Class frmScan
             End If
 
             If offsets(i - 1, 0) = True Then
-                errorbox.Text = errorbox.Text & "Fixed : " & level_name((i - 1)) & vbCr
-                MsgBox(level_name((i - 1)) & " fixed!")
+                errorbox.Text = errorbox.Text & "Fixed : " & level_name(i - 1) & vbCr
+                MsgBox(level_name(i - 1) & " fixed!")
             End If
             ' The whole buffer goes back at position 1. Only the flagged bytes differ from what
             ' was read.
@@ -177,9 +177,6 @@ Public Class frmScan
 
                 If offsets(i - 1, 0) = True Then
                     j = j + 1
-                Else
-                    j = j
-
                 End If
             Next
             If j = 0 And errors = "" Then
