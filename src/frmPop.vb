@@ -4,7 +4,7 @@ Public Class frmPop
     Private hfile As String
     Dim MyFilePath As String = "C:\Program Files\Bullfrog\Populous\levels"
     Private myFile As String
-    Private i As Integer 'DO LOOP vars
+    Private i As Integer 'loop counter
     Private i2 As Integer = 0
     Private i3 As Integer = 1 'hdr offset
     Private player As Integer = 2 'tag number
@@ -24,10 +24,10 @@ Public Class frmPop
             ' checked below.
             content = New String(vbNullChar, 616) 'represents header size (always 616 on fe)
             myFile = MyFilePath + "\levl2" + level_array(i2) + ".hdr" 'opens in order of player size
-            'check hdr lenght; a missing file counts as length 0
+            'check hdr length; a missing file counts as length 0
             Dim fi As New FileInfo(myFile)
-            Dim lng As Long = If(fi.Exists, fi.Length, 0)
-            If lng <> 616 Then 'not a hdr
+            Dim size As Long = If(fi.Exists, fi.Length, 0)
+            If size <> 616 Then 'not a hdr
                 MsgBox("Invalid HDR File! Aborted Procedure: levl2" + level_array(i2) + ".hdr")
                 pb1.Value = 0
                 ' i2 is a form field, so it is reset here or the next click would index past the
